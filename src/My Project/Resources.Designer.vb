@@ -1,0 +1,20 @@
+Namespace My.Resources
+    Friend Module Resources
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    resourceMan = New Global.System.Resources.ResourceManager("Central_de_suporte.Resources", GetType(Resources).Assembly)
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        Friend ReadOnly Property Sugestões() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Sugestões"), System.Drawing.Bitmap)
+            End Get
+        End Property
+    End Module
+End Namespace
