@@ -105,7 +105,7 @@ Public Class Principal
         Mensagem += vbCrLf & "</body>" & vbCrLf & "</html>"
         ' The subject uses the previous day's date, as yyyy-MM-dd, plus whatever PegaDiaDaSemana
         ' returns for that same day written as dd/MM/yyyy.
-        EnviarEmailComAnexo(587, "nornerel@quamefen.com", "SMTP_PASSWORD", True, "quamefen.com", "nornerel@quamefen.com", "nornerel@quamefen.com;nornerelo@quamefen.com;nornerel@quamefen.com;nornerel@quamefen.com", "CC Servidor - Relatório " & Format(Date.Now.AddDays(-1), "yyyy-MM-dd") & " - " & PegaDiaDaSemana(Format(Date.Now.AddDays(-1), "dd/MM/yyyy"), False), Mensagem, True, "")
+        EnviarEmailComAnexo(587, "nornerel@quamefen.com", "SMTP_PASSWORD", True, My.Settings.HostSmtp, "nornerel@quamefen.com", "nornerel@quamefen.com;nornerelo@quamefen.com;nornerel@quamefen.com;nornerel@quamefen.com", "CC Servidor - Relatório " & Format(Date.Now.AddDays(-1), "yyyy-MM-dd") & " - " & PegaDiaDaSemana(Format(Date.Now.AddDays(-1), "dd/MM/yyyy"), False), Mensagem, True, "")
     End Sub
 
 
@@ -144,7 +144,7 @@ Public Class Principal
         Dim cliente As New System.Net.WebClient
         ' The text is saved as pas.pas beside the executable, shown, and then deleted before the
         ' news page opens.
-        cliente.DownloadFile("https:\\quamefen.com/pas/010665-002004-087626-000625-1007.PAS", Application.StartupPath & "\pas.pas")
+        cliente.DownloadFile(My.Settings.EndereçoNovidades, Application.StartupPath & "\pas.pas")
         Dim Texto As String = File.ReadAllText(Application.StartupPath & "\pas.pas")
         Dim Inverso = Nothing
         MessageBox.Show(Texto, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
