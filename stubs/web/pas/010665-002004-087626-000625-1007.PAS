@@ -1,0 +1,1 @@
+Aviso de exemplo do servidor de teste: esta versão não tem novidades.
