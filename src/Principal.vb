@@ -143,12 +143,15 @@ Public Class Principal
     Private Sub Label2_Click(sender As Object, e As EventArgs) Handles Label2.Click
         Dim cliente As New System.Net.WebClient
         ' The text is saved as pas.pas beside the executable, shown, and then deleted before the
-        ' news page opens.
-        cliente.DownloadFile(My.Settings.EndereçoNovidades, Application.StartupPath & "\pas.pas")
-        Dim Texto As String = File.ReadAllText(Application.StartupPath & "\pas.pas")
-        Dim Inverso = Nothing
-        MessageBox.Show(Texto, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-        File.Delete(Application.StartupPath & "\pas.pas")
+        ' news page opens. When it can't be downloaded, the news page opens without it.
+        Try
+            cliente.DownloadFile(My.Settings.EndereçoNovidades, Application.StartupPath & "\pas.pas")
+            Dim Texto As String = File.ReadAllText(Application.StartupPath & "\pas.pas")
+            Dim Inverso = Nothing
+            MessageBox.Show(Texto, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            File.Delete(Application.StartupPath & "\pas.pas")
+        Catch
+        End Try
         BotãoNovidades()
     End Sub
     Function CriptoGrafa(Texto As String) As String

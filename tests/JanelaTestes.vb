@@ -70,6 +70,15 @@ Public Class JanelaTestes
             Assert.False(File.Exists(Aviso))
             Assert.True(Janela.WebBrowser1.Visible)
             Assert.False(Janela.PictureBox1.Visible)
+            ' With no notice to download, no message shows and the news page still opens.
+            Dispara(Janela.Label6, "Click", EventArgs.Empty)
+            Global.Central_de_suporte.My.MySettings.Default("EndereçoNovidades") = "http://127.0.0.1:8000/pas/nada.PAS"
+            Try
+                Assert.Empty(Mensagens(Sub() Dispara(Janela.Label2, "Click", EventArgs.Empty)))
+            Finally
+                Global.Central_de_suporte.My.MySettings.Default.Reload()
+            End Try
+            Assert.True(Janela.WebBrowser1.Visible)
         End Using
     End Sub
 
