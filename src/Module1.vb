@@ -217,11 +217,11 @@ Module Module1
 
     Private Declare Function URLDownloadToFile Lib "urlmon" _
          Alias "URLDownloadToFileA" _
-            (ByVal pCaller As Long, _
+            (ByVal pCaller As IntPtr, _
          ByVal szURL As String, _
          ByVal szFileName As String, _
-         ByVal dwReserved As Long, _
-         ByVal lpfnCB As Long) As Long
+         ByVal dwReserved As Integer, _
+         ByVal lpfnCB As IntPtr) As Integer
 
     Private Const ERROR_SUCCESS As Long = 0&
     Private Const BINDF_GETNEWESTVERSION As Long = &H10

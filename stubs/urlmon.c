@@ -1,13 +1,14 @@
 /* Stand-in for Windows' urlmon.dll: URLDownloadToFileA, as Module1 declares it, downloads a URL to a
    file with libcurl. Returns 0 (S_OK) on success, INET_E_DOWNLOAD_FAILURE otherwise. */
+#include <stdint.h>
 #include <stdio.h>
 #include <curl/curl.h>
 
-long URLDownloadToFileA(long pCaller, const char *szURL, const char *szFileName, long dwReserved, long lpfnCB)
+int32_t URLDownloadToFileA(void *pCaller, const char *szURL, const char *szFileName, uint32_t dwReserved, void *lpfnCB)
 {
     FILE *file = fopen(szFileName, "wb");
     if (!file)
-        return 0x800C0008L;
+        return (int32_t)0x800C0008;
     CURL *curl = curl_easy_init();
     CURLcode result = CURLE_FAILED_INIT;
     if (curl) {
@@ -21,7 +22,7 @@ long URLDownloadToFileA(long pCaller, const char *szURL, const char *szFileName,
     fclose(file);
     if (result != CURLE_OK) {
         remove(szFileName);
-        return 0x800C0008L;
+        return (int32_t)0x800C0008;
     }
     return 0;
 }
