@@ -20,6 +20,8 @@ Module Module1
 
             .Save()
         End With
+        Pen.Dispose()
+        GP.Dispose()
 
     End Sub
 
@@ -158,8 +160,10 @@ Module Module1
             Dim Anexo As System.Net.Mail.Attachment
 
             If Anexos = Nothing Then Anexos = Application.StartupPath & "\Central de suporte.xml"
-            Anexo = New System.Net.Mail.Attachment(Anexos)
-            Anexo.Name = Anexos
+            If Anexos <> Application.StartupPath & "\Central de suporte.xml" Then
+                Anexo = New System.Net.Mail.Attachment(Anexos)
+                Anexo.Name = Anexos
+            End If
 
             SmtpServer.UseDefaultCredentials = False
             SmtpServer.Credentials = New Net.NetworkCredential(E_mailUsadoParaEnvio, SenhaDoE_mailUsadoParaEnvio)
