@@ -7,7 +7,7 @@ Public Class Principal
     Dim DistânciaDeParagrafoDoMenu As Long = 12
     Dim ConteúdoRelatório As String
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Principal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The layout runs, and the home page starts loading, before the modal report message
         ' blocks the thread.
         TelaInicial()
