@@ -232,10 +232,8 @@ Module Module1
     Private Const INTERNET_FLAG_RELOAD As Long = &H80000000
 
     Public Function DownloadFile(sSourceUrl As String, sLocalFile As String) As Boolean
-        Dim bSuccess As Boolean
         ' True only when the API returns 0 (S_OK).
-        bSuccess = (URLDownloadToFile(0, sSourceUrl, sLocalFile, _
+        DownloadFile = (URLDownloadToFile(0, sSourceUrl, sLocalFile, _
            BINDF_GETNEWESTVERSION, 0) = ERROR_SUCCESS)
-        DownloadFile = bSuccess
     End Function
 End Module

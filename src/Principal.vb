@@ -147,7 +147,6 @@ Public Class Principal
         Try
             cliente.DownloadFile(My.Settings.EndereçoNovidades, Application.StartupPath & "\pas.pas")
             Dim Texto As String = File.ReadAllText(Application.StartupPath & "\pas.pas")
-            Dim Inverso = Nothing
             MessageBox.Show(Texto, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             File.Delete(Application.StartupPath & "\pas.pas")
         Catch
@@ -155,17 +154,14 @@ Public Class Principal
         BotãoNovidades()
     End Sub
     Function CriptoGrafa(Texto As String) As String
-        Dim Caractere As String = Nothing
-        Dim RetornoCaractere As String = Nothing
         Dim Tamanho As Long = Len(Texto)
         For i = 1 To Tamanho
             ' Not on a Byte gives 255 minus the code, so "A" (65) becomes 190, and applying the
             ' function twice gives back the original text. A character whose Asc code is above 255
             ' makes CByte throw an OverflowException.
-            RetornoCaractere = Chr(Not CByte(Asc(Mid(Texto, i, 1))))
             ' For empty input the loop never runs and the function returns Nothing, not an empty
             ' string.
-            CriptoGrafa += RetornoCaractere
+            CriptoGrafa += Chr(Not CByte(Asc(Mid(Texto, i, 1))))
         Next
     End Function
 
