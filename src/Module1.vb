@@ -210,9 +210,8 @@ Module Module1
     Public Sub BarraMouseMove(Y As Long, X As Long, Frm As Form, Botão As Integer)
         On Error Resume Next
 
-        ' &H100000 is MouseButtons.Left. Moving by the offset from the press point keeps the
-        ' grabbed spot under the cursor.
-        If Botão = &H100000 And PodeMover = True Then
+        ' Moving by the offset from the press point keeps the grabbed spot under the cursor.
+        If Botão = MouseButtons.Left And PodeMover = True Then
             Frm.Left += X - MouseDownX
             Frm.Top += Y - MouseDownY
         End If
@@ -233,7 +232,7 @@ Module Module1
 
     Public Function DownloadFile(sSourceUrl As String, sLocalFile As String) As Boolean
         ' True only when the API returns 0 (S_OK).
-        DownloadFile = (URLDownloadToFile(0, sSourceUrl, sLocalFile, _
-           BINDF_GETNEWESTVERSION, 0) = ERROR_SUCCESS)
+        DownloadFile = (URLDownloadToFile(IntPtr.Zero, sSourceUrl, sLocalFile, _
+           BINDF_GETNEWESTVERSION, IntPtr.Zero) = ERROR_SUCCESS)
     End Function
 End Module
